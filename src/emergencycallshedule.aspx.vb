@@ -201,14 +201,15 @@ Public Class NS_EmergencyCallShedule
                     ii = Nothing
                     If pscnt = 0 Then
 
-                        Call SaveDoctorsCallShedule()
-                        RunScript("ShowSuccess('Call schedules saved');")
-                        txtRepeatdays.Value = ""
-                        txtDepartment.Value = ""
-                        divRepeatdays.InnerHtml = ""
-                        hidEdit.Value = "N"
-                        txtDate.Value = DateTime.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
-                        objGenFun.RunScript(Me, "$('#btSave').attr('disabled', 'disabled');", True)
+                        If SaveDoctorsCallShedule() Then
+                            RunScript("ShowSuccess('Call schedules saved');")
+                            txtRepeatdays.Value = ""
+                            txtDepartment.Value = ""
+                            divRepeatdays.InnerHtml = ""
+                            hidEdit.Value = "N"
+                            txtDate.Value = DateTime.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
+                            objGenFun.RunScript(Me, "$('#btSave').attr('disabled', 'disabled');", True)
+                        End If
 
                     Else
 

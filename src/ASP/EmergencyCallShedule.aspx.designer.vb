@@ -4,6 +4,7 @@ Option Explicit On
 Namespace ASP
 Public Class ns_emergencycallshedule_aspx
     Inherits Global.NS_EmergencyCallShedule
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
@@ -89,9 +90,9 @@ Public Class ns_emergencycallshedule_aspx
         parameterContainer.Controls(1).RenderControl(__w)
         parameterContainer.Controls(2).RenderControl(__w)
         parameterContainer.Controls(3).RenderControl(__w)
-        Me.WriteUTF8ResourceString(__w, 0, 11592, True)
+        Me.WriteUTF8ResourceString(__w, 0, 353, True)
         __w.Write(Session("HoCode"))
-        Me.WriteUTF8ResourceString(__w, 11592, 12611, True)
+        Me.WriteUTF8ResourceString(__w, 353, 3031, True)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
@@ -250,7 +251,7 @@ Public Class ns_emergencycallshedule_aspx
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
     Private Sub __BuildControl__control8(ByVal __ctrl As System.Web.UI.Control)
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(24203, 1527, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3384, 485, True))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCodeAttribute()> _
@@ -395,10 +396,10 @@ Public Class ns_emergencycallshedule_aspx
         CType(__ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "min-height: 350px; width: 100%; display: block;")
         Dim __ctrl1 As System.Web.UI.WebControls.Repeater
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(25730, 579, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3869, 111, True))
         __ctrl1 = Me.__BuildControlrptDoctor()
         __parser.AddParsedSubObject(__ctrl1)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(26309, 440, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3980, 44, True))
         Return __ctrl
     End Function
 
@@ -473,7 +474,7 @@ Public Class ns_emergencycallshedule_aspx
         Dim __ctrl5 As System.Web.UI.HtmlControls.HtmlGenericControl
         Dim __ctrl6, __ctrl7, __ctrl8, __ctrl9 As System.Web.UI.WebControls.Button
         Dim __parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(26749, 868, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4024, 173, True))
         __ctrl1 = Me.__BuildControltxtDoctorName()
         __parser.AddParsedSubObject(__ctrl1)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                             "))
@@ -485,10 +486,10 @@ Public Class ns_emergencycallshedule_aspx
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                         </td>" & vbCrLf & "                                    <td style=""box-sizing:border-box;width:10%"">" & vbCrLf & "                                       "))
         __ctrl4 = Me.__BuildControlbtnAddDoctor()
         __parser.AddParsedSubObject(__ctrl4)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(27617, 337, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4197, 82, True))
         __ctrl5 = Me.__BuildControltab1()
         __parser.AddParsedSubObject(__ctrl5)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(27954, 304, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4279, 63, True))
         __ctrl6 = Me.__BuildControlbtnCancel()
         __parser.AddParsedSubObject(__ctrl6)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                 "))
@@ -600,22 +601,22 @@ Public Class ns_emergencycallshedule_aspx
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "    "))
         __ctrl5 = Me.__BuildControlupdateProgress1()
         __parser.AddParsedSubObject(__ctrl5)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(28258, 760, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4342, 42, True))
         __ctrl6 = Me.__BuildControldivconfirmation()
         __parser.AddParsedSubObject(__ctrl6)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(29018, 880, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4384, 156, True))
         __ctrl7 = Me.__BuildControltxtDate()
         __parser.AddParsedSubObject(__ctrl7)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                             "))
         __ctrl8 = Me.__BuildControlbtnDoctor()
         __parser.AddParsedSubObject(__ctrl8)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(29898, 370, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4540, 101, True))
         __ctrl9 = Me.__BuildControltxtRepeatdays()
         __parser.AddParsedSubObject(__ctrl9)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(30268, 294, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4641, 64, True))
         __ctrl10 = Me.__BuildControldivRepeatdays()
         __parser.AddParsedSubObject(__ctrl10)
-        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(30562, 368, True))
+        __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(4705, 147, True))
         __ctrl11 = Me.__BuildControltxtDepartment()
         __parser.AddParsedSubObject(__ctrl11)
         __parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                             "))
