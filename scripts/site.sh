@@ -32,7 +32,7 @@ serve() {
     fastcgi-mono-server4 /applications=/:"$root"/src/ /socket=tcp:127.0.0.1:9000 &
     nginx -p "$root"/ -c conf/nginx.conf -g 'daemon off;' &
     for _ in $(seq 60); do
-        curl -s -o /dev/null http://127.0.0.1:8080/Login.aspx && return
+        curl -sf -o /dev/null http://127.0.0.1:8080/Login.aspx && return
         sleep 1
     done
     echo "the site did not answer at http://127.0.0.1:8080/" >&2

@@ -60,8 +60,7 @@ Public Class EmergencyCallSheduleTests
         page.AddDoctor("Anil Kumar", "DR1")
         page.AddDoctor("Beena Thomas", "DR2")
         page.AddDoctor("Deepa Menon", "DR4")
-        Dim deleteButton = page.RowField(1, "rptDoctorCode").Replace("rptDoctorCode", "imgDelete")
-        page.Post("", deleteButton & ".x", "5", deleteButton & ".y", "5")
+        page.DeleteRow(1)
         Assert.Equal({"Anil Kumar:DR1:1", "Deepa Menon:DR4:2"}, page.Rows())
     End Sub
 

@@ -41,6 +41,12 @@ Public Class SitePage
         Post("btnAddDoctor", "txtDoctorName", Name, "hidDoctorCode", Code)
     End Sub
 
+    ' A row's delete ImageButton posts the point clicked and no event target.
+    Public Sub DeleteRow(ByVal Row As Integer)
+        Dim button As String = RowField(Row, "rptDoctorCode").Replace("rptDoctorCode", "imgDelete")
+        Post("", button & ".x", "5", button & ".y", "5")
+    End Sub
+
     ' The listed rows as "name:code:priority", in order.
     Public Function Rows() As List(Of String)
         Dim names = Regex.Matches(Html, "_lblDOCNAME[^>]*>([^<]*)<").Select(Function(m) m.Groups(1).Value).ToList()
