@@ -99,9 +99,6 @@ Public Class NS_EmergencyCallShedule
         dt.Columns.Add("PRIORITY")
         Dim lbl_Docname As New Label
         Dim lbl_DocCode As New HtmlInputHidden
-        Dim _ITMID_str As New HtmlInputCheckBox
-        Dim sub_exist As Boolean
-        sub_exist = True
         ' The list is rebuilt from the rows now shown, so priorities typed into the rows are kept
         ' when a doctor is added.
         For i As Integer = 0 To rptDoctor.Items.Count - 1 ' Loop end for items
@@ -143,8 +140,6 @@ Public Class NS_EmergencyCallShedule
             dt.Columns.Add("PRIORITY")
             Dim lbl_Docname As New Label
             Dim lbl_DocCode As New HtmlInputHidden
-            Dim _ITMID_str As New HtmlInputCheckBox
-            Dim sub_exist As Boolean
             Dim j As Integer
             j = 0
             For i As Integer = 0 To rptDoctor.Items.Count - 1  ' Loop end for items
@@ -303,7 +298,6 @@ Public Class NS_EmergencyCallShedule
         Try
             txtDoctorName.Value = String.Empty
             hidDoctorCode.Value = String.Empty
-            Dim dt As New DataTable
             ' An empty string works as an empty sequence, so binding it clears the repeater.
             rptDoctor.DataSource = ""
             rptDoctor.DataBind()
